@@ -42,7 +42,7 @@ Public Class Form1
 
         Dim Arquivo As String = ""
         ' Only an empty box is rejected. Spaces or an invalid path get through, File.Exists
-        ' returns False for them, and the user sees "not found".
+        ' returns False for them, and the user sees the error from File.Create.
         If Not String.IsNullOrEmpty(txtArquivoTexto.Text) Then
             Arquivo = txtArquivoTexto.Text
         Else
@@ -55,21 +55,25 @@ Public Class Form1
         ' This branch runs only when no file is at the path, so File.Create never truncates an
         ' existing file here.
         If Not System.IO.File.Exists(Arquivo) Then
-            ' Criar ou sobrescrever o arquivo 
-            Using fs As System.IO.FileStream = System.IO.File.Create(Arquivo)
-                Dim info As Byte()
-                ' GetBytes never includes the byte-order mark, so the file starts straight with
-                ' the text and has no trailing newline.
-                info = New System.Text.UTF8Encoding(True).GetBytes("Lanvevio .net - Quase tudo para Visual Basic")
-                ' Adicione o texto ao arquivo 
-                fs.Write(info, 0, info.Length)
-            End Using
+            Try
+                ' Criar ou sobrescrever o arquivo 
+                Using fs As System.IO.FileStream = System.IO.File.Create(Arquivo)
+                    Dim info As Byte()
+                    ' GetBytes never includes the byte-order mark, so the file starts straight with
+                    ' the text and has no trailing newline.
+                    info = New System.Text.UTF8Encoding(True).GetBytes("Lanvevio .net - Quase tudo para Visual Basic")
+                    ' Adicione o texto ao arquivo 
+                    fs.Write(info, 0, info.Length)
+                End Using
 
-            ' The read comes after the create stream is closed, because File.Create opens the file
-            ' with no sharing.
-            Using sr As System.IO.StreamReader = System.IO.File.OpenText(Arquivo)
-                rtbTexto.Text = sr.ReadToEnd
-            End Using
+                ' The read comes after the create stream is closed, because File.Create opens the file
+                ' with no sharing.
+                Using sr As System.IO.StreamReader = System.IO.File.OpenText(Arquivo)
+                    rtbTexto.Text = sr.ReadToEnd
+                End Using
+            Catch ex As Exception
+                MessageBox.Show("Erro : " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
 
         Else
             MessageBox.Show("Ja existe um arquivo com esse nome ", "Informe o nome do arquivo",
@@ -163,15 +167,19 @@ Public Class Form1
         If Not String.IsNullOrEmpty(ArquivoDestino) Then
             If System.IO.File.Exists(Arquivo) Then
                 ' File.Copy without the overwrite flag throws if the target exists, so any old
-                ' target is removed first.
-                If System.IO.File.Exists(ArquivoDestino) Then
-                    'verificar se ja existe um arquivo de destino com esse nome
-                    'se existir deleto ele 
-                    System.IO.File.Delete(ArquivoDestino)
-                End If
+                ' target is removed first, unless it is the source itself.
+                Try
+                    If System.IO.File.Exists(ArquivoDestino) AndAlso Not String.Equals(System.IO.Path.GetFullPath(ArquivoDestino), System.IO.Path.GetFullPath(Arquivo), StringComparison.OrdinalIgnoreCase) Then
+                        'verificar se ja existe um arquivo de destino com esse nome
+                        'se existir deleto ele 
+                        System.IO.File.Delete(ArquivoDestino)
+                    End If
 
-                System.IO.File.Copy(Arquivo, ArquivoDestino)
-                MessageBox.Show("Arquivo copiado com sucesso", "Cópia", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    System.IO.File.Copy(Arquivo, ArquivoDestino)
+                    MessageBox.Show("Arquivo copiado com sucesso", "Cópia", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Catch ex As Exception
+                    MessageBox.Show("Erro : " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
             Else
                 MessageBox.Show("Arquivo não encontrado ", "Nome do arquivo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
@@ -204,19 +212,22 @@ Public Class Form1
         If Not String.IsNullOrEmpty(ArquivoDestino) Then
 
 
-            ' The input is joined to the name with no separator, so it must end in a backslash, as
-            ' the default "c:\dados\" does. With ticks 123 the result is "c:\dados\teste1123.txt".
-            ' Without the slash, "c:\dados" gives "c:\dadosteste1123.txt" in c:\.
-            Dim caminho As String = ArquivoDestino & "teste1" & DateTime.Now.Ticks & ".txt"
+            ' Path.Combine adds the backslash when the input has none, so with ticks 123 both
+            ' "c:\dados\" and "c:\dados" give "c:\dados\teste1123.txt".
+            Try
+                Dim caminho As String = System.IO.Path.Combine(ArquivoDestino, "teste1" & DateTime.Now.Ticks & ".txt")
 
-            If System.IO.File.Exists(Arquivo) Then
-                ' File.Move needs the target folder to exist and the target name to be free. The
-                ' tick count in the name makes a clash between two clicks unlikely.
-                System.IO.File.Move(Arquivo, caminho)
-                MessageBox.Show("Arquivo movido com sucesso", "Mover arquivo", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Else
-                MessageBox.Show("Arquivo não encontrado ", "Nome do arquivo", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            End If
+                If System.IO.File.Exists(Arquivo) Then
+                    ' File.Move needs the target folder to exist and the target name to be free. The
+                    ' tick count in the name makes a clash between two clicks unlikely.
+                    System.IO.File.Move(Arquivo, caminho)
+                    MessageBox.Show("Arquivo movido com sucesso", "Mover arquivo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Else
+                    MessageBox.Show("Arquivo não encontrado ", "Nome do arquivo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
+            Catch ex As Exception
+                MessageBox.Show("Erro : " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         Else
             MessageBox.Show("Arquivo de destino inválido ", "Informe o nome e caminho do arquivo de destino",
                 MessageBoxButtons.OK, MessageBoxIcon.Information)

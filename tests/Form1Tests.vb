@@ -81,6 +81,8 @@ Public Class Form1Tests
         File.WriteAllText(destino, "antigo e mais longo")
         Press(form.btnCopiar, destino)
         Assert.Equal("novo", File.ReadAllText(destino))
+        Assert.StartsWith("Erro : ", Press(form.btnCopiar, arquivo).Last())
+        Assert.Equal("novo", File.ReadAllText(arquivo))
     End Sub
 
     <Fact>
@@ -92,6 +94,9 @@ Public Class Form1Tests
         Dim movido = Assert.Single(Directory.GetFiles(pasta))
         Assert.Matches("teste1\d+\.txt$", movido)
         Assert.Equal("conteudo", File.ReadAllText(movido))
+        File.WriteAllText(arquivo, "sem separador")
+        Press(form.btnMover, pasta.TrimEnd(Path.DirectorySeparatorChar))
+        Assert.Equal(2, Directory.GetFiles(pasta).Length)
     End Sub
 
     <Fact>
@@ -125,10 +130,12 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub CriarRefusesAnExistingFile()
+    Public Sub CriarRefusesAnExistingFileOrAMissingFolder()
         File.WriteAllText(arquivo, "conteudo")
         Assert.Equal({"Ja existe um arquivo com esse nome "}, Press(form.btnCriar))
         Assert.Equal("conteudo", File.ReadAllText(arquivo))
+        form.txtArquivoTexto.Text = Path.Combine(folder, "falta", "teste.txt")
+        Assert.StartsWith("Erro : ", Assert.Single(Press(form.btnCriar)))
     End Sub
 
     <Fact>
@@ -139,10 +146,11 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub CopiarAndMoverWithTheInputBoxCancelledDoNothing()
+    Public Sub CopiarAndMoverCancelledOrIntoAMissingFolderDoNothing()
         File.WriteAllText(arquivo, "conteudo")
         For Each button In {form.btnCopiar, form.btnMover}
             Assert.Equal({"Procurar por nome", "Arquivo de destino inválido "}, Press(button, Nothing))
+            Assert.StartsWith("Erro : ", Press(button, Path.Combine(folder, "falta", "x")).Last())
         Next
         Assert.Equal({arquivo}, Directory.GetFileSystemEntries(folder))
     End Sub
