@@ -23,7 +23,7 @@ Public Class Form1
                 ' With Multiselect on, FileName holds only the first selected file.
                 txtArquivoTexto.Text = ofd1.FileName
             Catch securityException As System.Security.SecurityException
-                MessageBox.Show("Erro de segurança Contate o administrador de segurança da rede." & ChrW(10) & ChrW(10) & "Mensagem : " & securityException.Message & ChrW(10) & ChrW(10) & "Detalhes (enviar ao suporte):" & ChrW(10) & ChrW(10) & securityException.StackTrace)
+                MessageBox.Show("Erro de segurança Contate o administrador de segurança da rede." & vbLf & vbLf & "Mensagem : " & securityException.Message & vbLf & vbLf & "Detalhes (enviar ao suporte):" & vbLf & vbLf & securityException.StackTrace)
             Catch ex As Exception
                 MessageBox.Show("Erro : " & ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
